@@ -13,7 +13,7 @@ Module funcDB
 
         Try
             ' Opens kunshu.db beside the executable, with a fresh connection per call.
-            adoCon.ConnectionString = "Version=3;Data Source=" & Application.StartupPath & "\kunshu.db;"
+            adoCon.ConnectionString = "Version=3;Data Source=" & IO.Path.Combine(Application.StartupPath, "kunshu.db") & ";"
             adoCon.Open()
             adoCom = adoCon.CreateCommand
 
@@ -50,7 +50,7 @@ Module funcDB
         Dim adoCon As New SQLiteConnection
 
         Try
-            adoCon.ConnectionString = "Version=3;Data Source=" & Application.StartupPath & "\kunshu.db;"
+            adoCon.ConnectionString = "Version=3;Data Source=" & IO.Path.Combine(Application.StartupPath, "kunshu.db") & ";"
             adoCon.Open()
             adoCom = adoCon.CreateCommand
 
