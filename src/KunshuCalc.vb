@@ -158,8 +158,11 @@ Public Class KunshuCalc
 
             ' Only the first result row is added. Its column order (recipe_id, item_name,
             ' item_num, item_nums, item_set, item_setnum) must match the grid's column order from
-            ' col_RecipeNo to col_ItemNumSum.
-            dgvListItem.Rows.Add(data.Rows(0).ItemArray)
+            ' col_RecipeNo to col_ItemNumSum. The cells are filled before the row is added, so
+            ' RowEnter, which Mono raises as the first row is added, reads its values.
+            Dim row As New DataGridViewRow
+            row.CreateCells(dgvListItem, data.Rows(0).ItemArray)
+            dgvListItem.Rows.Add(row)
 
             doCalc()
 

@@ -118,8 +118,11 @@ Public Class Save
             kc.btn_ListReset_Click(Nothing, Nothing)
 
             For rowCnt = 0 To dt.Rows.Count - 1
-                ' The SELECT's column order must match the grid's column order.
-                kc.dgvListItem.Rows.Add(dt.Rows(rowCnt).ItemArray)
+                ' The SELECT's column order must match the grid's column order. The cells are
+                ' filled before the row is added, so RowEnter reads its values under Mono too.
+                Dim row As New DataGridViewRow
+                row.CreateCells(kc.dgvListItem, dt.Rows(rowCnt).ItemArray)
+                kc.dgvListItem.Rows.Add(row)
             Next
 
             ' Recalculation runs once, after all rows are added.
