@@ -82,20 +82,20 @@ Public Class KunshuCalc
 
     Private Sub btn_plus00001_Click(sender As System.Object, e As System.EventArgs) Handles btn_plus00001.Click
         '該当数値をプラス１
-        If num_ItemNum.Value + 1 < num_ItemNum.Maximum Then
+        If num_ItemNum.Value + 1 <= num_ItemNum.Maximum Then
             num_ItemNum.Value += 1
         End If
     End Sub
 
     Private Sub btn_plus00010_Click(sender As System.Object, e As System.EventArgs) Handles btn_plus00010.Click
         '該当数値をプラス１０
-        If num_ItemNum.Value + 10 < num_ItemNum.Maximum Then
+        If num_ItemNum.Value + 10 <= num_ItemNum.Maximum Then
             num_ItemNum.Value += 10
         End If
     End Sub
     Private Sub btn_plus00100_Click(sender As System.Object, e As System.EventArgs) Handles btn_plus00100.Click
         '該当数値をプラス１００
-        If num_ItemNum.Value + 100 < num_ItemNum.Maximum Then
+        If num_ItemNum.Value + 100 <= num_ItemNum.Maximum Then
             num_ItemNum.Value += 100
         End If
 
@@ -103,14 +103,14 @@ Public Class KunshuCalc
 
     Private Sub btn_plus01000_Click(sender As System.Object, e As System.EventArgs) Handles btn_plus01000.Click
         '該当数値をプラス１０００
-        If num_ItemNum.Value + 1000 < num_ItemNum.Maximum Then
+        If num_ItemNum.Value + 1000 <= num_ItemNum.Maximum Then
             num_ItemNum.Value += 1000
         End If
     End Sub
 
     Private Sub btn_plus10000_Click(sender As System.Object, e As System.EventArgs) Handles btn_plus10000.Click
         '該当数値をプラス10000
-        If num_ItemNum.Value + 10000 < num_ItemNum.Maximum Then
+        If num_ItemNum.Value + 10000 <= num_ItemNum.Maximum Then
             num_ItemNum.Value += 10000
         End If
     End Sub
@@ -155,6 +155,10 @@ Public Class KunshuCalc
 
         If retry.GetType = GetType(System.Data.DataTable) Then
             data = CType(retry, DataTable)
+            ' No item selected, or the item has no live recipe: nothing to add.
+            If data.Rows.Count = 0 Then
+                Exit Sub
+            End If
 
             ' Only the first result row is added. Its column order (recipe_id, item_name,
             ' item_num, item_nums, item_set, item_setnum) must match the grid's column order from

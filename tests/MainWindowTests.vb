@@ -25,7 +25,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub QuantityButtonsAddWhileBelowTheMaximumAndZeroResets()
+    Public Sub QuantityButtonsAddUpToTheMaximumAndZeroResets()
         For Each plus In {Main.btn_plus00001, Main.btn_plus00010, Main.btn_plus00100, Main.btn_plus01000, Main.btn_plus10000}
             plus.PerformClick()
         Next
@@ -34,7 +34,7 @@ Public Class MainWindowTests
         Main.btn_plus00001.PerformClick()
         Main.btn_plus00001.PerformClick()
         Main.btn_plus10000.PerformClick()
-        Assert.Equal(Main.num_ItemNum.Maximum - 1, Main.num_ItemNum.Value)
+        Assert.Equal(Main.num_ItemNum.Maximum, Main.num_ItemNum.Value)
         Main.btn_reset00000.PerformClick()
         Assert.Equal(0D, Main.num_ItemNum.Value)
     End Sub
@@ -55,6 +55,9 @@ Public Class MainWindowTests
     <Fact>
     Public Sub AddingARowFillsTheListTotalsAndMemo()
         Add("武器", "鉄の剣", 0)
+        Assert.Empty(Rows(Main.dgvListItem))
+        funcDB.funcDB_DoSQL("UPDATE M_Recipe SET delete_flg = 1 WHERE recipe_id = 2")
+        Add("武器", "鋼の剣", 5)
         Assert.Empty(Rows(Main.dgvListItem))
         Add("武器", "鉄の剣", 300)
         Assert.Equal({"1|鉄の剣|1|300|300|300"}, Rows(Main.dgvListItem))
