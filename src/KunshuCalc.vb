@@ -5,7 +5,7 @@ Public Class KunshuCalc
         'カテゴリー情報取得
 
         Dim sqlSelect As String = Nothing
-        Dim retry As Object
+        Dim result As Object
         Dim data As DataTable
 
         sqlSelect = "SELECT C.category_id, C.category_name "
@@ -20,11 +20,11 @@ Public Class KunshuCalc
         sqlSelect &= "GROUP BY C.category_id"
         sqlSelect &= "; "
 
-        retry = funcDB_DoSelect(sqlSelect, Nothing)
+        result = funcDB_DoSelect(sqlSelect, Nothing)
 
         ' Any result other than a Boolean is treated as the category table.
-        If retry.GetType <> GetType(Boolean) Then
-            data = CType(retry, DataTable)
+        If result.GetType <> GetType(Boolean) Then
+            data = CType(result, DataTable)
             '-- コンボボックスにデータ格納
             With cmb_CategoryList
                 .ValueMember = "category_id"
@@ -40,7 +40,7 @@ Public Class KunshuCalc
         'カテゴリーに見合ったアイテム情報を取得
         Dim sqlSelect As String = Nothing
         Dim sqlParam As ArrayList
-        Dim retry As Object
+        Dim result As Object
         Dim data As DataTable
 
         sqlParam = New ArrayList
@@ -54,10 +54,10 @@ Public Class KunshuCalc
         sqlParam.Clear()
         sqlParam.Add(New Object() {SqlDbType.Int, cmb_CategoryList.SelectedValue})
 
-        retry = funcDB_DoSelect(sqlSelect, sqlParam)
+        result = funcDB_DoSelect(sqlSelect, sqlParam)
 
-        If retry.GetType <> GetType(Boolean) Then
-            data = CType(retry, DataTable)
+        If result.GetType <> GetType(Boolean) Then
+            data = CType(result, DataTable)
             '-- コンボボックスにデータ格納
             With cmb_ItemList
                 .ValueMember = "item_id"
@@ -120,7 +120,7 @@ Public Class KunshuCalc
 
         Dim sqlSelect As String = Nothing
         Dim sqlParam As ArrayList
-        Dim retry As Object
+        Dim result As Object
         Dim data As DataTable
 
         ' ♪03 Sta
@@ -151,10 +151,10 @@ Public Class KunshuCalc
         sqlParam.Clear()
         sqlParam.Add(New Object() {SqlDbType.Int, cmb_ItemList.SelectedValue})
 
-        retry = funcDB_DoSelect(sqlSelect, sqlParam)
+        result = funcDB_DoSelect(sqlSelect, sqlParam)
 
-        If retry.GetType = GetType(System.Data.DataTable) Then
-            data = CType(retry, DataTable)
+        If result.GetType = GetType(System.Data.DataTable) Then
+            data = CType(result, DataTable)
             ' No item selected, or the item has no live recipe: nothing to add.
             If data.Rows.Count = 0 Then
                 Exit Sub
@@ -184,7 +184,7 @@ Public Class KunshuCalc
         txtMaterialMemo.Clear()
         Dim sqlSelectList As String = Nothing
         Dim sqlParamList As ArrayList
-        Dim retryList As Object
+        Dim resultList As Object
         Dim dataList As DataTable
         Dim memo As String
 
@@ -224,13 +224,13 @@ Public Class KunshuCalc
         ' rows with 4 and 2 sets totals 3*4 + 3*2 = 18.
         sqlSelectList += " ) GROUP BY item_name ORDER BY item_id"
 
-        retryList = funcDB_DoSelect(sqlSelectList, sqlParamList)
+        resultList = funcDB_DoSelect(sqlSelectList, sqlParamList)
 
         'メモ用文字列
         memo = ""
 
-        If retryList.GetType() = GetType(DataTable) Then
-            dataList = CType(retryList, DataTable)
+        If resultList.GetType() = GetType(DataTable) Then
+            dataList = CType(resultList, DataTable)
 
             For i = 0 To dataList.Rows.Count - 1 Step 1
                 dgvListMaterial.Rows.Add(dataList.Rows(i).ItemArray)
@@ -257,7 +257,7 @@ Public Class KunshuCalc
         Dim i As Integer
         Dim sqlSelect As String = Nothing
         Dim sqlParam As ArrayList
-        Dim retry As Object
+        Dim result As Object
         Dim data As DataTable
 
         dgvListOneItem.Rows.Clear()
@@ -292,9 +292,9 @@ Public Class KunshuCalc
 
             sqlParam.Add(New Object() {SqlDbType.Int, dgvListItem.Rows(e.RowIndex).Cells("col_RecipeNo").Value})
 
-            retry = funcDB_DoSelect(sqlSelect, sqlParam)
-            If retry.GetType = GetType(System.Data.DataTable) Then
-                data = CType(retry, DataTable)
+            result = funcDB_DoSelect(sqlSelect, sqlParam)
+            If result.GetType = GetType(System.Data.DataTable) Then
+                data = CType(result, DataTable)
                 For i = 0 To data.Rows.Count - 1
                     dgvListOneItem.Rows.Add(data.Rows(i).ItemArray)
                 Next
