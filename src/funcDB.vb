@@ -5,7 +5,7 @@ Module funcDB
     ''' Returns the rows as a DataTable, or False after showing any error.
     ''' </summary>
     Public Function funcDB_DoSelect(ByVal strSql As String, _
-                                    Optional ByVal strParams As ArrayList = Nothing)
+                                    Optional ByVal sqlParams As ArrayList = Nothing)
         Dim adoCom As SQLiteCommand = Nothing
         Dim adoCon As New SQLiteConnection
         Dim adoRes As SQLiteDataReader = Nothing
@@ -18,11 +18,11 @@ Module funcDB
             adoCom = adoCon.CreateCommand
 
             adoCom.Parameters.Clear()
-            If strParams IsNot Nothing Then
-                For i As Integer = 0 To strParams.Count - 1
+            If sqlParams IsNot Nothing Then
+                For i As Integer = 0 To sqlParams.Count - 1
                     ' Item 0 of each pair is the parameter type and item 1 its value; the SQL must
                     ' use @p0, @p1 in list order.
-                    adoCom.Parameters.Add("@p" & i, strParams(i)(0)).Value = strParams(i)(1)
+                    adoCom.Parameters.Add("@p" & i, sqlParams(i)(0)).Value = sqlParams(i)(1)
                 Next
             End If
             adoCom.CommandText = strSql
@@ -45,7 +45,7 @@ Module funcDB
     ''' Returns True, or False after showing any error.
     ''' </summary>
     Public Function funcDB_DoSQL(ByVal strSql As String, _
-                                 Optional ByVal strParams As ArrayList = Nothing)
+                                 Optional ByVal sqlParams As ArrayList = Nothing)
         Dim adoCom As SQLiteCommand = Nothing
         Dim adoCon As New SQLiteConnection
 
@@ -55,9 +55,9 @@ Module funcDB
             adoCom = adoCon.CreateCommand
 
             adoCom.Parameters.Clear()
-            If strParams IsNot Nothing Then
-                For i As Integer = 0 To strParams.Count - 1
-                    adoCom.Parameters.Add("@p" & i, strParams(i)(0)).Value = strParams(i)(1)
+            If sqlParams IsNot Nothing Then
+                For i As Integer = 0 To sqlParams.Count - 1
+                    adoCom.Parameters.Add("@p" & i, sqlParams(i)(0)).Value = sqlParams(i)(1)
                 Next
             End If
             adoCom.CommandText = strSql
